@@ -200,7 +200,7 @@ Public Class frmMain
         ' The same file is overwritten on each change. If saving or setting fails the error is
         ' ignored and the old wallpaper stays.
         Try
-            strString = MyAppDataPath & "\PeldeNia.bmp"
+            strString = System.IO.Path.Combine(MyAppDataPath, "PeldeNia.bmp")
             bmp.Save(strString, System.Drawing.Imaging.ImageFormat.Bmp)
             SetWallpaper(strString, WallpaperLocation.Center)
         Catch ex As Exception
@@ -617,7 +617,7 @@ Public Class frmMain
                 End Select
 
                 If RnSet = ic Then
-                    SelectFile = folder & "\" & System.IO.Path.GetFileName(dic)
+                    SelectFile = dic
                     Exit For
                 End If
 
