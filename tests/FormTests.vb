@@ -59,16 +59,20 @@ Public Class FormTests
 
     <Fact>
     Public Sub AWrongKeyKeepsTheRestriction()
+        Dim shown As String = Nothing
+        File.WriteAllText(Path.Combine(Application.StartupPath, "dc.ini"), "KEY:saved" & vbCrLf)
         Using frm = Started()
             Dim said = Answering(DialogResult.OK, AddressOf frm.試用制限の解除ToolStripMenuItem.PerformClick,
                                  Sub(f)
                                      Dim key = DirectCast(f, frmKey)
-                                     If key.txtKaijoKey.Text = "" Then
+                                     If shown Is Nothing Then
+                                         shown = key.txtKaijoKey.Text
                                          key.txtKaijoKey.Text = "1234-5678"
                                          key.BeginInvoke(New MethodInvoker(AddressOf key.btnSave.PerformClick))
                                      End If
                                  End Sub)
             Assert.Equal({"キーが正しくありません。正しいキーを入力してください。"}, said)
+            Assert.Equal("saved", shown)
             Assert.True(RiyoSeigen)
             Assert.Equal("1234-5678", MyKaijoKey)
         End Using

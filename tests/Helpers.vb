@@ -8,9 +8,7 @@ Friend Module Helpers
 
     ' Nothing saved, no wallpaper, and dc.ini beside the program that hosts the tests.
     Friend Sub Reset()
-        If Not File.Exists(Path.Combine(Application.StartupPath, "dc.ini")) Then
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dc.ini"), Path.Combine(Application.StartupPath, "dc.ini"))
-        End If
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dc.ini"), Path.Combine(Application.StartupPath, "dc.ini"), True)
         File.Delete(Path.Combine(MyAppDataPath, "dc.conf"))
         File.Delete(Wallpaper)
     End Sub
