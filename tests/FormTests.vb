@@ -14,13 +14,18 @@ Public Class FormTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub StartWithASavedFileRunsSubmit()
+    ' Starts the program with file mode and a picture saved in the settings.
+    Private Function StartedWithAFile() As frmMain
         ReadConf()
         dcMode = "File"
         dcFilePath = Path.Combine(Pictures(800, 600, "a.bmp"), "a.bmp")
         SaveConf()
-        Using frm = Started()
+        Return Started()
+    End Function
+
+    <Fact>
+    Public Sub StartWithASavedFileRunsSubmit()
+        Using frm = StartedWithAFile()
             Assert.True(File.Exists(Wallpaper))
             Assert.True(frm.Timer1.Enabled)
             Assert.False(frm.Visible)
@@ -94,11 +99,7 @@ Public Class FormTests
 
     <Fact>
     Public Sub TrayMenuShowsTheSettingsAndStopsTheTimer()
-        ReadConf()
-        dcFilePath = Path.Combine(Pictures(800, 600, "a.jpg"), "a.jpg")
-        dcMode = "File"
-        SaveConf()
-        Using frm = Started()
+        Using frm = StartedWithAFile()
             Assert.True(frm.Timer1.Enabled)
             frm.ToolStripMenuItem1.PerformClick()
             Assert.True(frm.Visible)

@@ -31,7 +31,7 @@ Public Class WallpaperTests
     Public Sub FileModeDrawsTheCalendarAndNoticeOnThePicture()
         Using bmp = FileMode(600, 900, "Tate")
             Assert.Equal(Screen.Height, bmp.Height)
-            Assert.Equal(600 * Screen.Height \ 900, bmp.Width, 1)
+            Assert.Equal(600 * Screen.Height \ 900, bmp.Width, 1.0)
             Assert.True(Drawn(bmp, New Rectangle(10, 10, 200, 20)))
             Assert.True(Drawn(bmp, New Rectangle(bmp.Width - 240, bmp.Height - 200, 200, 140)))
         End Using
@@ -41,13 +41,13 @@ Public Class WallpaperTests
     Public Sub FitByWidthAndAutoRefitByHeight()
         Using bmp = FileMode(1200, 600, "Yoko")
             Assert.Equal(Screen.Width, bmp.Width)
-            Assert.Equal(600 * Screen.Width \ 1200, bmp.Height, 1)
+            Assert.Equal(600 * Screen.Width \ 1200, bmp.Height, 1.0)
         End Using
         ' Too low when fitted by width: fitted by height, wider than the screen, the notice in the
         ' centred part that shows.
         Using bmp = FileMode(Screen.Width * 3, Screen.Height, "Auto")
             Assert.Equal(Screen.Height, bmp.Height)
-            Assert.Equal(Screen.Width * 3, bmp.Width, 1)
+            Assert.Equal(Screen.Width * 3, bmp.Width, 1.0)
             Assert.False(Drawn(bmp, New Rectangle(10, 10, 200, 20)))
             Assert.True(Drawn(bmp, New Rectangle(Screen.Width + 10, 10, 200, 20)))
         End Using
