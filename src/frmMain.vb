@@ -227,19 +227,18 @@ Public Class frmMain
         If Y0 >= 1851 And Y0 <= 1899 Then
             ' SR and SS are the March and September equinox days, each year range with its own
             ' constants.
-            SR = 19.8277 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1983) / 4)
-            SS = 22.2588 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1983) / 4)
+            SR = Int(19.8277 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1983) / 4))
+            SS = Int(22.2588 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1983) / 4))
         ElseIf Y0 >= 1900 And Y0 <= 1979 Then
-            SR = 20.8357 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1983) / 4)
-            SS = 23.2588 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1983) / 4)
+            SR = Int(20.8357 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1983) / 4))
+            SS = Int(23.2588 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1983) / 4))
         ElseIf Y0 >= 1980 And Y0 <= 2099 Then
-            ' For 2024: 20.8431 + 0.242194 * 44 - 11 = 20.4996, which the Integer assignment
-            ' stores as 20.
-            SR = 20.8431 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1980) / 4)
-            SS = 23.2488 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1980) / 4)
+            ' For 2025: 20.8431 + 0.242194 * 45 - 11 = 20.7418, which Int rounds down to 20.
+            SR = Int(20.8431 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1980) / 4))
+            SS = Int(23.2488 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1980) / 4))
         ElseIf Y0 >= 2100 And Y0 <= 2150 Then
-            SR = 21.851 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1980) / 4)
-            SS = 24.2488 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1980) / 4)
+            SR = Int(21.851 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1980) / 4))
+            SS = Int(24.2488 + 0.242194 * (Y0 - 1980) - Int((Y0 - 1980) / 4))
         End If
 
         ' Outside 1851 to 2150 SR and SS stay 0 and no equinox entry is written. Entries written

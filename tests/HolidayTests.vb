@@ -5,6 +5,7 @@ Public Class HolidayTests
     <InlineData("2027/01/11", "Red")>
     <InlineData("2027/01/04", "WhiteSmoke")>
     <InlineData("2024/03/20", "Red")>
+    <InlineData("2025/03/20", "Red")>
     <InlineData("2027/02/13", "Blue")>
     Public Sub DayColours(ByVal day As String, ByVal colour As String)
         Using frm As New frmMain()
