@@ -25,7 +25,14 @@ Public Class frmMain
         bgWidth = objScale.Width - 12
         objScale = System.Windows.Forms.SystemInformation.MaxWindowTrackSize
         bgHight = objScale.Height - 12
-        Dim myBitmap As Bitmap = New System.Drawing.Bitmap(ImageFilePath)
+        Dim myBitmap As Bitmap
+        ' SelectFile gives "" when the folder no longer holds a picture; a picture that is gone or
+        ' cannot be read leaves the old wallpaper.
+        Try
+            myBitmap = New System.Drawing.Bitmap(ImageFilePath)
+        Catch ex As Exception
+            Exit Sub
+        End Try
 
         Dim hight0, width0 As Integer
 

@@ -124,8 +124,9 @@ Public Class WallpaperTests
     <InlineData("rdoDay", -24, True)>
     <InlineData("rdoHour", -1, True)>
     <InlineData("rdoMinutes", 0, True)>
+    <InlineData("rdoMinutes", 0, False, True)>
     <InlineData("rdoFileMode", -24, True)>
-    Public Sub TimerChangesThePictureWhenDue(ByVal timing As String, ByVal hoursAgo As Integer, ByVal changes As Boolean)
+    Public Sub TimerChangesThePictureWhenDue(ByVal timing As String, ByVal hoursAgo As Integer, ByVal changes As Boolean, Optional ByVal emptied As Boolean = False)
         Using frm = Started()
             frm.txtFolderPath.Text = Pictures(600, 900, "a.jpg")
             frm.txtFilePath.Text = Path.Combine(frm.txtFolderPath.Text, "a.jpg")
@@ -135,6 +136,8 @@ Public Class WallpaperTests
             Dim tick = Sub() GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.Timer1, {EventArgs.Empty})
             tick()
             File.Delete(Wallpaper)
+            ' A folder emptied while the timer runs leaves the old wallpaper.
+            If emptied Then File.Delete(Path.Combine(frm.txtFolderPath.Text, "a.jpg"))
             frm.OldTime = Now.AddHours(hoursAgo)
             tick()
             Assert.Equal(changes, File.Exists(Wallpaper))
