@@ -63,6 +63,7 @@ Public Class frmMain
                     ' 1920x640, then 3204x1068.
                     If bgWidth * bgHight > bmp.Width * bmp.Height Then
                         '横幅に合わせた結果、小さくなった場合再度サイズ調整を行う
+                        bmp.Dispose()
                         bmp = New System.Drawing.Bitmap(myBitmap, width0 * (bgHight / hight0), bgHight)
                     End If
                 End If
@@ -213,9 +214,13 @@ Public Class frmMain
         Catch ex As Exception
         End Try
 
-        ' A Bitmap loaded from a path keeps the file open until disposed; bmp is a separate scaled
-        ' copy and stays usable.
+        ' A Bitmap loaded from a path keeps the file open until disposed; the drawing objects are
+        ' released too, as a change may come every second.
         myBitmap.Dispose()
+        canvas.Dispose()
+        FlameFont.Dispose()
+        FlameFontToday.Dispose()
+        bmp.Dispose()
 
     End Sub
 
