@@ -482,7 +482,7 @@ Public Class frmMain
             Else
                 ' Only the last three characters are checked, so a .jpeg file is rejected. Dir
                 ' returns "" when the path matches no file.
-                ExtFileName = UCase(dirinfo.Substring(dirinfo.Length - 3, 3))
+                ExtFileName = UCase(Microsoft.VisualBasic.Right(dirinfo, 3))
                 If ExtFileName = "JPG" OrElse _
                    ExtFileName = "BMP" Then
                     Msg = ""
@@ -528,7 +528,7 @@ Public Class frmMain
                 Msg = "フォルダが見つかりません。再度指定してから実行してください。"
             End Try
 
-            If ic = 0 Then
+            If ic = 0 And Msg = "" Then
                 Msg = "画像ファイル(JPG/BMP)が見つかりません。" & vbCrLf
                 Msg = Msg & "画像ファイルを含むフォルダを指定しなおしてから実行してください。"
             End If
