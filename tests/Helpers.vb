@@ -38,6 +38,11 @@ Friend Module Helpers
         frm.btnSubmit.PerformClick()
     End Sub
 
+    ' One tick of the program's timer, as when its interval has passed.
+    Friend Sub Tick(ByVal frm As frmMain)
+        GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.Timer1, {EventArgs.Empty})
+    End Sub
+
     ' Runs action; message boxes opened meanwhile are closed with answer and their texts returned,
     ' other modal windows go to onDialog.
     Friend Function Answering(ByVal answer As DialogResult, ByVal action As Action, Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)

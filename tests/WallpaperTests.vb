@@ -116,6 +116,12 @@ Public Class WallpaperTests
             Assert.Equal(1000, frm.Timer1.Interval)
             Assert.True(File.Exists(Wallpaper))
             frm.Timer1.Stop()
+            ' A change a second must not pile up memory: each picture left behind is megabytes.
+            Dim before = Diagnostics.Process.GetCurrentProcess().WorkingSet64
+            For i = 1 To 20
+                Tick(frm)
+            Next
+            Assert.True(Diagnostics.Process.GetCurrentProcess().WorkingSet64 - before < 20000000L)
         End Using
     End Sub
 
@@ -133,13 +139,12 @@ Public Class WallpaperTests
             DirectCast(frm.Controls.Find(timing, True)(0), RadioButton).Checked = True
             Submit(frm)
             frm.Timer1.Stop()
-            Dim tick = Sub() GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.Timer1, {EventArgs.Empty})
-            tick()
+            Tick(frm)
             File.Delete(Wallpaper)
             ' A folder emptied while the timer runs leaves the old wallpaper.
             If emptied Then File.Delete(Path.Combine(frm.txtFolderPath.Text, "a.jpg"))
             frm.OldTime = Now.AddHours(hoursAgo)
-            tick()
+            Tick(frm)
             Assert.Equal(changes, File.Exists(Wallpaper))
         End Using
     End Sub
